@@ -83,7 +83,7 @@ Public Class Form1
 
     Private Sub ReadClipboard()
         Dim IData As IDataObject = Clipboard.GetDataObject
-        If IData.GetDataPresent(DataFormats.Text) Then
+        If IData IsNot Nothing AndAlso IData.GetDataPresent(DataFormats.Text) Then
             TextBox1.Text = IData.GetData(DataFormats.Text)
         Else
             TextBox1.Text = "Please paste the URL to decode here"
