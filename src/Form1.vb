@@ -42,7 +42,7 @@ Public Class Form1
 
     Private Function RemoveHotmailPrefix(ByVal sURL As String) As String
         Dim iHMPrefix As Integer
-        iHMPrefix = InStr(sURL, HMIdentifier2, CompareMethod.Binary)
+        iHMPrefix = InStr(sURL, HMIdentifier2, CompareMethod.Text)
         ' InStr and Mid are 1-based. If HMIdentifier2 starts at 5 and HMIdentifier2_Len is 3, the
         ' result begins at character 8.
         RemoveHotmailPrefix = Mid(sURL, iHMPrefix + HMIdentifier2_Len)
