@@ -5,7 +5,7 @@ Public Class Form1
     'Hotmail's link redirector and the marker after which the encoded target URL starts
     Private Const HMIdentifier1 As String = "/cgi-bin/linkrd"
     Private Const HMIdentifier2 As String = "hm___action="
-    Private Const HMIdentifier2_Len As Integer = 12
+    Private Shared ReadOnly HMIdentifier2_Len As Integer = HMIdentifier2.Length
 
     Public Shared Sub Main()
         System.Windows.Forms.Application.Run(New Form1)
